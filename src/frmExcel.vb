@@ -281,12 +281,12 @@ Public Class frmExcel
                     End Try
 
 
-                    ' The fonts are read from the Windows fonts folder and are not embedded, so
+                    ' The fonts are read from the system's fonts folder and are not embedded, so
                     ' the viewer or printer must supply them. CP1254 is the Windows Turkish code
                     ' page.
-                    bf = BaseFont.CreateFont("C:\\windows\\fonts\\arial.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
-                    bf1 = BaseFont.CreateFont("C:\\windows\\fonts\\cour.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
-                    bf2 = BaseFont.CreateFont("C:\\windows\\fonts\\wingding.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
+                    bf = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\arial.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
+                    bf1 = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\cour.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
+                    bf2 = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\wingding.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
                     Font1 = New iTextSharp.text.Font(bf, 9, iTextSharp.text.Font.NORMAL)
 
                     mf.Open()
@@ -781,7 +781,12 @@ sonraki:
                     End If
 
 
-                    System.Diagnostics.Process.Start(pdfAdi)
+                    ' Mono's shell can't open a document, so there xdg-open is asked directly.
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then
+                        System.Diagnostics.Process.Start("xdg-open", """" + pdfAdi.Replace("\", "/") + """")
+                    Else
+                        System.Diagnostics.Process.Start(pdfAdi)
+                    End If
 
                 End If
             End With
