@@ -442,10 +442,10 @@ Public Class frmExcel
                                 If Pencere(PencereHangisi, 16) = "1" Then
                                     mycb = pw.DirectContent
 
-                                    ' Unlike the other element kinds, this block has no Try. An
-                                    ' unknown column name or a missing Bualani.jpg throws out of
-                                    ' PDFYap.
-                                    If Not DBNull.Value.Equals(.Fields(Pencere(PencereHangisi, 15)).Value) Then
+                                    ' Unlike the other element kinds, this block has no Try. A
+                                    ' field with no column ("0") is skipped; an unknown column name
+                                    ' or a missing Bualani.jpg throws out of PDFYap.
+                                    If Trim(Pencere(PencereHangisi, 15)) <> "0" AndAlso Not DBNull.Value.Equals(.Fields(Pencere(PencereHangisi, 15)).Value) Then
                                         adres = .Fields.Item(Pencere(PencereHangisi, 15)).Value
 
                                         If adres.Length > 0 Then

@@ -31,7 +31,7 @@ Module Yardimci
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Klasor) Then
             Environment.SetEnvironmentVariable("PATH", Klasor & ":" & Environment.GetEnvironmentVariable("PATH"))
         End If
-        For Each dosya In {PdfYolu, DemoYolu, GoruntuleyiciKaydi}
+        For Each dosya In {PdfYolu, DemoYolu, GoruntuleyiciKaydi, IO.Path.Combine(Klasor, "yeni.kdm")}
             IO.File.Delete(dosya)
         Next
         If demo IsNot Nothing Then
@@ -42,13 +42,19 @@ Module Yardimci
         KodMatik.AnaDosyaAdi = ""
         KodMatik.TamAnaDosyaAdi = ""
         Mesajlar.Clear()
+        AnaPencereyiAc()
+    End Sub
+
+    ''' <summary>Starts the main window anew, so that its Load runs again.</summary>
+    Sub AnaPencereyiAc()
         KodMatik.My.MyProject.Forms.Ana.Dispose()
         KodMatik.My.MyProject.Forms.Ana.Show()
     End Sub
 
     ''' <summary>
     ''' Answers, in order, the file dialogs that open while the returned timer runs: a path picks
-    ''' that file, Nothing cancels. Message boxes are read into Mesajlar and closed.
+    ''' that file, Nothing or no answer left cancels. Message boxes are read into Mesajlar and
+    ''' closed.
     ''' </summary>
     Function Yanitla(ParamArray yollar() As String) As Timer
         Dim sira As New Queue(Of String)(yollar)
@@ -65,7 +71,7 @@ Module Yardimci
                     ElseIf f.GetType().Name = "DialogForm" Then
                         Dim ad As ComboBox = f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                         OnerilenAd = ad.Text
-                        Dim yol As String = sira.Dequeue()
+                        Dim yol As String = If(sira.Count > 0, sira.Dequeue(), Nothing)
                         If yol Is Nothing Then
                             f.Controls.OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick()
                         Else
