@@ -64,19 +64,18 @@ Public Class DuzenTestleri
     Sub Kaydet_IlkSeferYolSorarSonrakilerAyniDosyayaYazar()
         Baslat()
         DuzenOku(Duzen)
-        Dim kdm As String = IO.Path.Combine(Klasor, "yeni.kdm")
         Using form = ExcelAc(Veri("liste.xlsx"))
             PdfHazirla(form)
             Assert.Equal("yenidosya.kdm", OnerilenAd)
-            Assert.Equal("KDM Dosyası: " & kdm, KodMatik.My.MyProject.Forms.Ana.Label4.Text)
-            Dim ilk As String = IO.File.ReadAllText(kdm)
+            Assert.Equal("KDM Dosyası: " & KdmYolu, KodMatik.My.MyProject.Forms.Ana.Label4.Text)
+            Dim ilk As String = IO.File.ReadAllText(KdmYolu)
             KodMatik.Pencere(2, 15) = "Ad Soyad"
             OnerilenAd = Nothing
             Using Yanitla()
                 form.Button2.PerformClick()
             End Using
             Assert.Null(OnerilenAd)
-            Assert.Equal(ilk.Remove(ilk.Length - 2) & "E=2=Ad Soyad" & vbCrLf & vbCrLf, IO.File.ReadAllText(kdm))
+            Assert.Equal(ilk.Remove(ilk.Length - 2) & "E=2=Ad Soyad" & vbCrLf & vbCrLf, IO.File.ReadAllText(KdmYolu))
             Assert.Equal(String.Join(vbCrLf, KodMatik.omr_dosya, "", "0", "0/0",
                                      "M=2=AD SOYAD=300=350=200=900=12",
                                      "R=4=RESIM=600=800=200=400=resim",
@@ -92,7 +91,7 @@ Public Class DuzenTestleri
             PdfHazirla(form)
         End Using
         Assert.Equal({"Lütfen, önce OMR / FMT dosyası seçin."}, Mesajlar)
-        Assert.False(IO.File.Exists(IO.Path.Combine(Klasor, "yeni.kdm")))
+        Assert.False(IO.File.Exists(KdmYolu))
         Assert.False(IO.File.Exists(PdfYolu))
     End Sub
 End Class

@@ -10,6 +10,8 @@ Module Yardimci
     Public ReadOnly Klasor As String = KodMatik.My.MyProject.Application.Info.DirectoryPath
     Public ReadOnly PdfYolu As String = IO.Path.Combine(Klasor, "kodmatik.pdf")
     Public ReadOnly DemoYolu As String = IO.Path.Combine(Klasor, "sys4078ap.dll")
+    ''' <summary>The .kdm path the tests give the save dialog.</summary>
+    Public ReadOnly KdmYolu As String = IO.Path.Combine(Klasor, "yeni.kdm")
     ''' <summary>Where the stand-in viewer writes the path it was handed.</summary>
     Public ReadOnly GoruntuleyiciKaydi As String = IO.Path.Combine(Klasor, "acilan.txt")
     Public ReadOnly Mesajlar As New List(Of String)
@@ -31,7 +33,7 @@ Module Yardimci
         If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Klasor) Then
             Environment.SetEnvironmentVariable("PATH", Klasor & ":" & Environment.GetEnvironmentVariable("PATH"))
         End If
-        For Each dosya In {PdfYolu, DemoYolu, GoruntuleyiciKaydi, IO.Path.Combine(Klasor, "yeni.kdm")}
+        For Each dosya In {PdfYolu, DemoYolu, GoruntuleyiciKaydi, KdmYolu}
             IO.File.Delete(dosya)
         Next
         If demo IsNot Nothing Then
@@ -103,9 +105,9 @@ Module Yardimci
         Return form
     End Function
 
-    ''' <summary>Presses "PDF Hazırla", answering the save dialog with the given .kdm path.</summary>
-    Sub PdfHazirla(ByVal form As KodMatik.frmExcel, Optional ByVal kdm As String = Nothing)
-        Using Yanitla(If(kdm, IO.Path.Combine(Klasor, "yeni.kdm")))
+    ''' <summary>Presses "PDF Hazırla", answering the save dialog with KdmYolu.</summary>
+    Sub PdfHazirla(ByVal form As KodMatik.frmExcel)
+        Using Yanitla(KdmYolu)
             form.Button2.PerformClick()
         End Using
     End Sub
