@@ -183,6 +183,7 @@ Public Class frmExcel
         Dim mycb As PdfContentByte
         Dim mf As Document
         Dim pw As PdfWriter
+        Dim pdfAkis As System.IO.FileStream
         Dim bf As BaseFont, bf1 As BaseFont, bf2 As BaseFont
         Dim Font1 As iTextSharp.text.Font
         Dim PtMmk As Single = 0.2834
@@ -270,7 +271,8 @@ Public Class frmExcel
                         mf = New Document(PageSize.A4, 0, 0, 0, 0)
                     End If
                     Try
-                        pw = PdfWriter.GetInstance(mf, New System.IO.FileStream(pdfAdi, System.IO.FileMode.Create))
+                        pdfAkis = New System.IO.FileStream(pdfAdi, System.IO.FileMode.Create)
+                        pw = PdfWriter.GetInstance(mf, pdfAkis)
                     Catch ex As Exception
                         MessageBox.Show("Lütfen kodmatik.pdf isimli dosyayı kapatınız, daha sonra devam ediniz.")
                         PDFYap = False
@@ -715,6 +717,7 @@ sonraki:
                     satirsayisi = satirsayisi - 1
 
                     mf.Close()
+                    pdfAkis.Close()
 
                     rs = Nothing
 

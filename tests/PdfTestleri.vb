@@ -5,11 +5,10 @@ Imports iTextSharp.text.pdf
 ''' <summary>"PDF Hazırla": the pages PDFYap writes for each row of data/liste.xlsx.</summary>
 Public Class PdfTestleri
     ''' <summary>Reads the layout, maps nothing more, and presses "PDF Hazırla".</summary>
-    Private Function PdfYap(ByVal duzen As String, Optional ByVal a5 As Boolean = False) As PdfReader
+    Private Function PdfYap(ByVal duzen As String) As PdfReader
         Baslat()
         DuzenOku(duzen.Replace("<resim>", Veri("resim")))
         Using form = ExcelAc(Veri("liste.xlsx"))
-            form.CheckBox1.Checked = a5
             PdfHazirla(form)
         End Using
         Return If(IO.File.Exists(PdfYolu), New PdfReader(PdfYolu), Nothing)
@@ -37,14 +36,22 @@ Public Class PdfTestleri
     Const AdSoyad As String = "2=M=AD SOYAD=300=350=0=200=900=12=0=0=0=0=0=Ad Soyad=0=0=0"
 
     <Fact>
-    Sub Sayfalar_HerSatiraBirSayfa_A4VeyaA5()
-        Dim a4 = PdfYap(AdSoyad)
-        Assert.Equal(4, a4.NumberOfPages)
-        Assert.Equal(iTextSharp.text.PageSize.A4.Height, a4.GetPageSize(4).Height)
-        a4.Close()
-        Dim a5 = PdfYap(AdSoyad, True)
+    Sub Sayfalar_HerSatiraBirSayfa_IkinciBasistaA5()
+        Baslat()
+        DuzenOku(AdSoyad)
+        Using form = ExcelAc(Veri("liste.xlsx"))
+            PdfHazirla(form)
+            Dim a4 As New PdfReader(PdfYolu)
+            Assert.Equal(4, a4.NumberOfPages)
+            Assert.Equal(iTextSharp.text.PageSize.A4.Height, a4.GetPageSize(4).Height)
+            a4.Close()
+            form.CheckBox1.Checked = True
+            PdfHazirla(form)
+        End Using
+        Dim a5 As New PdfReader(PdfYolu)
         Assert.Equal(4, a5.NumberOfPages)
         Assert.Equal(iTextSharp.text.PageSize.A5.Height, a5.GetPageSize(1).Height)
+        Assert.Empty(Mesajlar)
     End Sub
 
     <Fact>
