@@ -88,8 +88,7 @@ Public Class frmExcel
                         pencereadedi = Pencere(i, 3)
                         sayac = sayac + 1
                         gorsunmu = True
-                    End If
-                    If Val(Pencere(i, 18)) > 0 Then
+                    ElseIf Val(Pencere(i, 18)) > 0 Then
                         pencereadedi = Pencere(i, 3)
                         sayac = sayac + 1
                         gorsunmu = True
@@ -791,6 +790,8 @@ sonraki:
                         System.Diagnostics.Process.Start(pdfAdi)
                     End If
 
+                Else
+                    dbE1.Close()
                 End If
             End With
         End If

@@ -91,7 +91,7 @@ Public Class PdfTestleri
 
     <Fact>
     Sub BaloncukAlani_1EKDegerlerindeTumAlaniIsaretler()
-        Dim okuyucu = PdfYap("6=N=KATILDI=20=22=0=3=5=0=GA=0=0=0=0=Katildi=1=0=0")
+        Dim okuyucu = PdfYap("6=N=KATILDI=20=22=0=3=5=0=GA=0=0=0=0=Katildi=1=0=0" & vbCrLf & "7=N=ESLENMEDI=30=32=0=3=5=0=GA=0=0=0=0=0=1=0=0")
         Assert.Equal({"/Image 8x8"}, Resimler(okuyucu, 1))
         Assert.Equal({"/Image 8x8"}, Resimler(okuyucu, 2))
         Assert.Empty(Resimler(okuyucu, 3))
