@@ -69,7 +69,7 @@ Public Class frmExcel
     ''' Pencere row.
     ''' </summary>
     Private Sub PencereAyarla()
-        Dim pencereadedi As String = ""
+        Dim pencereAdi As String = ""
         Dim gorsunmu As Boolean = False
         Dim i, sayac As Integer
         For i = 1 To PencereSayac
@@ -85,11 +85,11 @@ Public Class frmExcel
             Select Case Pencere(i, 2)
                 Case "N"
                     If Pencere(i, 16) = "1" Then
-                        pencereadedi = Pencere(i, 3)
+                        pencereAdi = Pencere(i, 3)
                         sayac = sayac + 1
                         gorsunmu = True
                     ElseIf Val(Pencere(i, 18)) > 0 Then
-                        pencereadedi = Pencere(i, 3)
+                        pencereAdi = Pencere(i, 3)
                         sayac = sayac + 1
                         gorsunmu = True
                     End If
@@ -97,20 +97,20 @@ Public Class frmExcel
 
                     onek = "(Kodlanacak) "
                 Case "M"
-                    pencereadedi = Pencere(i, 3)
+                    pencereAdi = Pencere(i, 3)
                     sayac = sayac + 1
                     gorsunmu = True
                     renk = Color.Aquamarine
                     onek = "(Metin) "
 
                 Case "R"
-                    pencereadedi = Pencere(i, 3)
+                    pencereAdi = Pencere(i, 3)
                     sayac = sayac + 1
                     gorsunmu = True
                     renk = Color.PaleGreen
                     onek = "(Resim) "
                 Case "K"
-                    pencereadedi = Pencere(i, 3)
+                    pencereAdi = Pencere(i, 3)
                     sayac = sayac + 1
                     gorsunmu = True
                     renk = Color.Bisque
@@ -118,23 +118,23 @@ Public Class frmExcel
             End Select
             ctrl = Me.Controls.Item("TextBox" & sayac)
             If gorsunmu = True Then
-                textler(sayac) = pencereadedi
+                textler(sayac) = pencereAdi
                 sayilar(sayac) = i
 
-                ctrl.Text = onek & pencereadedi & " = " & Pencere(i, 15)
+                ctrl.Text = onek & pencereAdi & " = " & Pencere(i, 15)
                 ctrl.Visible = True
                 ctrl.BackColor = renk
             End If
             If Pencere(i, 15) <> "0" Then
 
-                pencereadedi = onek & pencereadedi & " = " & Pencere(i, 15)
+                pencereAdi = onek & pencereAdi & " = " & Pencere(i, 15)
             End If
             gorsunmu = False
         Next
     End Sub
 
 
-    Private Sub lblLabelTarget_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter, TextBox2.DragEnter, TextBox3.DragEnter, TextBox4.DragEnter, TextBox5.DragEnter, TextBox6.DragEnter,
+    Private Sub TextBox_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter, TextBox2.DragEnter, TextBox3.DragEnter, TextBox4.DragEnter, TextBox5.DragEnter, TextBox6.DragEnter,
     TextBox7.DragEnter, TextBox8.DragEnter, TextBox9.DragEnter, TextBox10.DragEnter, TextBox11.DragEnter, TextBox12.DragEnter, TextBox13.DragEnter, TextBox14.DragEnter, TextBox15.DragEnter, TextBox16.DragEnter,
     TextBox17.DragEnter, TextBox18.DragEnter, TextBox19.DragEnter, TextBox20.DragEnter, TextBox21.DragEnter, TextBox22.DragEnter, TextBox23.DragEnter, TextBox24.DragEnter,
     TextBox25.DragEnter, TextBox26.DragEnter, TextBox27.DragEnter, TextBox28.DragEnter, TextBox29.DragEnter, TextBox30.DragEnter, TextBox31.DragEnter, TextBox32.DragEnter,
@@ -149,7 +149,7 @@ Public Class frmExcel
         End If
     End Sub
 
-    Private Sub lblLabelTarget_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DragLeave, TextBox2.DragLeave, TextBox3.DragLeave, TextBox4.DragLeave, TextBox5.DragLeave, TextBox6.DragLeave,
+    Private Sub TextBox_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.DragLeave, TextBox2.DragLeave, TextBox3.DragLeave, TextBox4.DragLeave, TextBox5.DragLeave, TextBox6.DragLeave,
     TextBox7.DragLeave, TextBox8.DragLeave, TextBox9.DragLeave, TextBox10.DragLeave, TextBox11.DragLeave, TextBox12.DragLeave, TextBox13.DragLeave, TextBox14.DragLeave, TextBox15.DragLeave, TextBox16.DragLeave,
     TextBox17.DragLeave, TextBox18.DragLeave, TextBox19.DragLeave, TextBox20.DragLeave, TextBox21.DragLeave, TextBox22.DragLeave, TextBox23.DragLeave, TextBox24.DragLeave,
     TextBox25.DragLeave, TextBox26.DragLeave, TextBox27.DragLeave, TextBox28.DragLeave, TextBox29.DragLeave, TextBox30.DragLeave, TextBox31.DragLeave, TextBox32.DragLeave,
@@ -157,7 +157,7 @@ Public Class frmExcel
         sender.BorderStyle = BorderStyle.Fixed3D
     End Sub
 
-    Private Sub lblLabelTarget_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop, TextBox2.DragDrop, TextBox3.DragDrop, TextBox4.DragDrop, TextBox5.DragDrop, TextBox6.DragDrop,
+    Private Sub TextBox_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop, TextBox2.DragDrop, TextBox3.DragDrop, TextBox4.DragDrop, TextBox5.DragDrop, TextBox6.DragDrop,
     TextBox7.DragDrop, TextBox8.DragDrop, TextBox9.DragDrop, TextBox10.DragDrop, TextBox11.DragDrop, TextBox12.DragDrop, TextBox13.DragDrop, TextBox14.DragDrop, TextBox15.DragDrop, TextBox16.DragDrop,
     TextBox17.DragDrop, TextBox18.DragDrop, TextBox19.DragDrop, TextBox20.DragDrop, TextBox21.DragDrop, TextBox22.DragDrop, TextBox23.DragDrop, TextBox24.DragDrop,
     TextBox25.DragDrop, TextBox26.DragDrop, TextBox27.DragDrop, TextBox28.DragDrop, TextBox29.DragDrop, TextBox30.DragDrop, TextBox31.DragDrop, TextBox32.DragDrop,
@@ -184,25 +184,21 @@ Public Class frmExcel
         Dim pw As PdfWriter
         Dim pdfAkis As System.IO.FileStream
         Dim bf As BaseFont, bf1 As BaseFont, bf2 As BaseFont
-        Dim Font1 As iTextSharp.text.Font
         Dim PtMmk As Single = 0.2834
-        Dim sirano As Integer
         Dim AYukseklik As Single
-        Dim DosyaAdi As String
+        Dim Kodlanacak As String
 
 
         Dim pdfAdi As String
-        Dim disyatay, disdikey As Integer
-        Dim istenensutun, istenensatir As Integer
-        Dim DisX, Yatdusey As Integer
+        Dim karakterYeri As Integer
+        Dim DisX As Integer
         Dim Satiratla As Single
-        Dim top As String
+        Dim resimYolu As String
         Dim yapilacakmi As Boolean
-        Dim iki As Integer
         Dim sayac As Integer
 
 
-        Dim topsiletsin As Single
+        Dim ustBosluk As Single
         PDFYap = True
 
         ' These are the page heights of A5 and A4 in PDF points. PDF y grows upward, so every
@@ -219,8 +215,7 @@ Public Class frmExcel
         Dim TersKagit As Integer = 27
         Dim satirsayisi As Integer
         Dim Carpan As Double = 0.5294
-        topsiletsin = UsttenMesafe(1) * Carpan - 5
-        sirano = 0
+        ustBosluk = UsttenMesafe(1) * Carpan - 5
         Dim pencereSon As Integer = 0
 
         Dim dbE As DBEngine = New DBEngine()
@@ -288,7 +283,6 @@ Public Class frmExcel
                     bf = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\arial.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
                     bf1 = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\cour.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
                     bf2 = BaseFont.CreateFont(Environment.GetFolderPath(Environment.SpecialFolder.Fonts) + "\wingding.ttf", "CP1254", BaseFont.NOT_EMBEDDED)
-                    Font1 = New iTextSharp.text.Font(bf, 9, iTextSharp.text.Font.NORMAL)
 
                     mf.Open()
 
@@ -392,18 +386,18 @@ Public Class frmExcel
                                                     ' sits in the folder given by Pencere(..., 9). A
                                                     ' .jpg is preferred over a .png, and a row with
                                                     ' neither gets no picture.
-                                                    top = Pencere(PencereHangisi, 9) + "\" + adres + ".jpg"
+                                                    resimYolu = Pencere(PencereHangisi, 9) + "\" + adres + ".jpg"
                                                     yapilacakmi = False
-                                                    If System.IO.File.Exists(top) Then
+                                                    If System.IO.File.Exists(resimYolu) Then
                                                         yapilacakmi = True
                                                     Else
-                                                        top = Pencere(PencereHangisi, 9) + "\" + adres + ".png"
-                                                        If System.IO.File.Exists(top) Then
+                                                        resimYolu = Pencere(PencereHangisi, 9) + "\" + adres + ".png"
+                                                        If System.IO.File.Exists(resimYolu) Then
                                                             yapilacakmi = True
                                                         End If
                                                     End If
                                                     If yapilacakmi = True Then
-                                                        image2 = Image.GetInstance(top)
+                                                        image2 = Image.GetInstance(resimYolu)
                                                         If Not image2 Is Nothing Then
                                                             Dim BoyutX1 As Integer = PtMmk * Val(Pencere(PencereHangisi, 7)) + TersKagit
                                                             Dim BoyutY1 As Integer = AYukseklik - PtMmk * Val(Pencere(PencereHangisi, 5))
@@ -426,17 +420,8 @@ Public Class frmExcel
                             End If
                         Next
 
-                        disyatay = 10
-                        disdikey = 10
-                        Yatdusey = 3
-                        istenensutun = 3
-                        istenensatir = 4
-
 
                         For PencereHangisi = 1 To PencereSayac
-
-
-                            sirano = PencereHangisi
 
                             If Pencere(PencereHangisi, 2) = "N" Then
 
@@ -453,23 +438,23 @@ Public Class frmExcel
                                             ' Only the values 1, E, e and K count as marked; any
                                             ' other value leaves the area empty.
                                             If Trim(adres) = "1" Or Trim(adres) = "E" Or Trim(adres) = "e" Or Trim(adres) = "K" Then
-                                                Dim egear As Image = Nothing
+                                                Dim alanResmi As Image = Nothing
                                                 Dim dosya As String
                                                 dosya = My.Application.Info.DirectoryPath + "\Bualani.jpg"
 
 
-                                                egear = Image.GetInstance(dosya)
-                                                If Not egear Is Nothing Then
+                                                alanResmi = Image.GetInstance(dosya)
+                                                If Not alanResmi Is Nothing Then
                                                     ' The rectangle spans from the left column to one
                                                     ' past the right column, and from the top row to the
                                                     ' bottom row, in 12-point grid steps.
                                                     Dim tx As Integer = Satiratla * Val(Pencere(PencereHangisi, 7)) + DisX
-                                                    Dim ty As Integer = AYukseklik - (Satiratla * Val(Pencere(PencereHangisi, 5)) + topsiletsin)
+                                                    Dim ty As Integer = AYukseklik - (Satiratla * Val(Pencere(PencereHangisi, 5)) + ustBosluk)
                                                     Dim GenX As Integer = Satiratla * (Val(Pencere(PencereHangisi, 8)) + 1) + DisX - tx
-                                                    Dim Geny As Integer = AYukseklik - (Satiratla * Val(Pencere(PencereHangisi, 4)) + topsiletsin) - ty
-                                                    egear.SetAbsolutePosition(tx, ty)
-                                                    egear.ScaleToFit(GenX, Geny)
-                                                    mycb.AddImage(egear)
+                                                    Dim Geny As Integer = AYukseklik - (Satiratla * Val(Pencere(PencereHangisi, 4)) + ustBosluk) - ty
+                                                    alanResmi.SetAbsolutePosition(tx, ty)
+                                                    alanResmi.ScaleToFit(GenX, Geny)
+                                                    mycb.AddImage(alanResmi)
                                                 End If
                                             End If
                                         End If
@@ -478,21 +463,21 @@ Public Class frmExcel
 
                                 End If
                                 If Val(Pencere(PencereHangisi, 18)) > 0 Then
-                                    DosyaAdi = ""
+                                    Kodlanacak = ""
                                     Dim ek As Integer = 0
 
 
                                     If Trim(Pencere(PencereHangisi, 15)) <> "0" Then
                                         If Not DBNull.Value.Equals(.Fields(Pencere(PencereHangisi, 15)).Value) Then
 
-                                            DosyaAdi = .Fields.Item(Pencere(PencereHangisi, 15)).Value
+                                            Kodlanacak = .Fields.Item(Pencere(PencereHangisi, 15)).Value
                                         End If
                                     End If
                                     ' Each "*" is replaced with the last character of the field's
                                     ' set, so the set "ABCDE" turns "A*C" into "AEC".
-                                    For j = 1 To Len(DosyaAdi)
-                                        If Mid(DosyaAdi, j, 1) = "*" Then
-                                            Mid(DosyaAdi, j, 1) = Mid(Pencere(PencereHangisi, 11), Len(Pencere(PencereHangisi, 11)), 1)
+                                    For j = 1 To Len(Kodlanacak)
+                                        If Mid(Kodlanacak, j, 1) = "*" Then
+                                            Mid(Kodlanacak, j, 1) = Mid(Pencere(PencereHangisi, 11), Len(Pencere(PencereHangisi, 11)), 1)
                                         End If
 
                                     Next
@@ -515,8 +500,8 @@ Public Class frmExcel
                                     ' A value longer than the field is cut to the field's length,
                                     ' keeping its leftmost characters.
                                     If ek > 0 Then
-                                        If Len(DosyaAdi) > ek Then
-                                            DosyaAdi = Mid(DosyaAdi, 1, ek)
+                                        If Len(Kodlanacak) > ek Then
+                                            Kodlanacak = Mid(Kodlanacak, 1, ek)
                                         End If
 
                                     End If
@@ -526,54 +511,50 @@ Public Class frmExcel
                                     ' "0000012345".
                                     If Val(Pencere(PencereHangisi, 14)) > 0 Then
                                         If ek > 0 Then
-                                            If Len(DosyaAdi) < ek Then
+                                            If Len(Kodlanacak) < ek Then
                                                 Dim f As Integer
-                                                For f = 1 To ek - Len(DosyaAdi)
-                                                    DosyaAdi = "0" & DosyaAdi
+                                                For f = 1 To ek - Len(Kodlanacak)
+                                                    Kodlanacak = "0" & Kodlanacak
                                                 Next
                                             End If
                                         End If
                                     End If
 
-                                    iki = PencereHangisi
-
-                                    ' sayac steps together with i, so Mid(DosyaAdi, sayac, 1) is
+                                    ' sayac steps together with i, so Mid(Kodlanacak, sayac, 1) is
                                     ' always the current character.
                                     sayac = 1
 
                                     ' A set made of a single space means the field gets no
                                     ' bubbles. The jump goes to the end of the field loop and
                                     ' carries on with the next field.
-                                    If Pencere(iki, 11) = " " Then
+                                    If Pencere(PencereHangisi, 11) = " " Then
                                         GoTo sonraki
                                     End If
-                                    For i = 1 To Len(DosyaAdi)
+                                    For i = 1 To Len(Kodlanacak)
 
 
-                                        pencereSon = Val(Pencere(iki, 4))
+                                        pencereSon = Val(Pencere(PencereHangisi, 4))
 
                                         mycb = pw.DirectContent
                                         mycb.SetColorStroke(BaseColor.BLACK)
                                         mycb.BeginText()
-                                        ' DisYatay is the same variable as disyatay, since VB
-                                        ' names ignore case. It holds the 1-based place of the
-                                        ' current character in the field's character set from
-                                        ' Pencere(iki, 11), and that place picks the bubble row. A
-                                        ' character missing from the set gives 0 and lands on the
-                                        ' base row.
-                                        DisYatay = InStr(Pencere(iki, 11), Mid(DosyaAdi, sayac, 1))
+                                        ' karakterYeri is the 1-based place of the current
+                                        ' character in the field's set, Pencere(..., 11), and that
+                                        ' place picks the bubble row. A character missing from the
+                                        ' set gives 0 and lands on the base row.
+                                        karakterYeri = InStr(Pencere(PencereHangisi, 11), Mid(Kodlanacak, sayac, 1))
                                         If Pencere(PencereHangisi, 10) = "GA" Then
 
 
                                             ' For example, take the set "0123456789", the value
                                             ' "47", left column 3 and top row 5. The '4' is at
                                             ' place 5, so the mark goes at x = 12 * (1 + 3) + DisX
-                                            ' and y = AYukseklik - (12 * 10 + topsiletsin).
-                                            mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(iki, 7))) + DisX,
-                                                           AYukseklik - (Satiratla * (pencereSon + DisYatay) + topsiletsin))
+                                            ' and y = AYukseklik - (12 * 10 + ustBosluk).
+                                            mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                           AYukseklik - (Satiratla * (pencereSon + karakterYeri) + ustBosluk))
                                             ' A space in the value leaves its column unmarked but
                                             ' still uses up a position.
-                                            If Mid(DosyaAdi, i, 1) = " " Then
+                                            If Mid(Kodlanacak, i, 1) = " " Then
                                             Else
                                                 ' The Wingdings "l" glyph draws a filled circle,
                                                 ' which is the mark printed into the bubble.
@@ -583,38 +564,38 @@ Public Class frmExcel
                                         End If
 
                                         ' GY fills columns from right to left: the first character
-                                        ' goes to column Len(DosyaAdi) + left and the last to left
+                                        ' goes to column Len(Kodlanacak) + left and the last to left
                                         ' + 1.
                                         If Pencere(PencereHangisi, 10) = "GY" Then
-                                            Dim ersey As Integer = Len(DosyaAdi) - i + 1
-                                            mycb.SetTextMatrix(Satiratla * (ersey + Val(Pencere(iki, 7))) + DisX,
-                                                           AYukseklik - (Satiratla * (pencereSon + DisYatay) + topsiletsin))
-                                            If Mid(DosyaAdi, i, 1) = " " Then
+                                            Dim tersSira As Integer = Len(Kodlanacak) - i + 1
+                                            mycb.SetTextMatrix(Satiratla * (tersSira + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                           AYukseklik - (Satiratla * (pencereSon + karakterYeri) + ustBosluk))
+                                            If Mid(Kodlanacak, i, 1) = " " Then
                                             Else
                                                 mycb.SetFontAndSize(bf2, 13)
                                                 mycb.ShowText("l")
                                             End If
                                         End If
                                         ' LA and LY count rows upward from the bottom row in
-                                        ' Pencere(iki, 5) instead of down from the top row.
+                                        ' Pencere(PencereHangisi, 5) instead of down from the top.
                                         If Pencere(PencereHangisi, 10) = "LA" Then
-                                            pencereSon = Val(Pencere(iki, 5))
+                                            pencereSon = Val(Pencere(PencereHangisi, 5))
 
-                                            mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(iki, 7))) + DisX,
-                                                           AYukseklik - (Satiratla * (pencereSon - DisYatay) + topsiletsin))
-                                            If Mid(DosyaAdi, i, 1) = " " Then
+                                            mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                           AYukseklik - (Satiratla * (pencereSon - karakterYeri) + ustBosluk))
+                                            If Mid(Kodlanacak, i, 1) = " " Then
                                             Else
                                                 mycb.SetFontAndSize(bf2, 13)
                                                 mycb.ShowText("l")
                                             End If
                                         End If
                                         If Pencere(PencereHangisi, 10) = "LY" Then
-                                            Dim ersey As Integer = Len(DosyaAdi) - i + 1
-                                            pencereSon = Val(Pencere(iki, 5))
+                                            Dim tersSira As Integer = Len(Kodlanacak) - i + 1
+                                            pencereSon = Val(Pencere(PencereHangisi, 5))
 
-                                            mycb.SetTextMatrix(Satiratla * (ersey + Val(Pencere(iki, 7))) + DisX,
-                                                           AYukseklik - (Satiratla * (pencereSon - DisYatay) + topsiletsin))
-                                            If Mid(DosyaAdi, i, 1) = " " Then
+                                            mycb.SetTextMatrix(Satiratla * (tersSira + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                           AYukseklik - (Satiratla * (pencereSon - karakterYeri) + ustBosluk))
+                                            If Mid(Kodlanacak, i, 1) = " " Then
                                             Else
                                                 mycb.SetFontAndSize(bf2, 13)
                                                 mycb.ShowText("l")
@@ -625,9 +606,9 @@ Public Class frmExcel
                                         ' column by the character's place in the set.
                                         If Pencere(PencereHangisi, 10) = "AG" Then
 
-                                            mycb.SetTextMatrix(Satiratla * (i + DisYatay - 1 + Val(Pencere(iki, 7))) + DisX,
-                                                           AYukseklik - (Satiratla * (pencereSon + 1) + topsiletsin))
-                                            If Mid(DosyaAdi, i, 1) = " " Then
+                                            mycb.SetTextMatrix(Satiratla * (i + karakterYeri - 1 + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                           AYukseklik - (Satiratla * (pencereSon + 1) + ustBosluk))
+                                            If Mid(Kodlanacak, i, 1) = " " Then
                                             Else
                                                 mycb.SetFontAndSize(bf2, 13)
                                                 mycb.ShowText("l")
@@ -641,12 +622,12 @@ Public Class frmExcel
                                         ' its bubble column.
                                         If Mid(Pencere(PencereHangisi, 18), 2, 1) = "1" Then
                                             If Pencere(PencereHangisi, 10) = "GA" Then
-                                                mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(iki, 7))) + DisX,
-                                                               AYukseklik - (Satiratla * pencereSon + topsiletsin))
+                                                mycb.SetTextMatrix(Satiratla * (i + Val(Pencere(PencereHangisi, 7))) + DisX,
+                                                               AYukseklik - (Satiratla * pencereSon + ustBosluk))
                                             End If
                                             If Pencere(PencereHangisi, 10) = "AG" Then
-                                                mycb.SetTextMatrix(Satiratla * (Val(Pencere(iki, 7)) - 1) + DisX,
-                                                               AYukseklik - (Satiratla * (pencereSon + 1) + topsiletsin))
+                                                mycb.SetTextMatrix(Satiratla * (Val(Pencere(PencereHangisi, 7)) - 1) + DisX,
+                                                               AYukseklik - (Satiratla * (pencereSon + 1) + ustBosluk))
                                             End If
 
                                             If Pencere(PencereHangisi, 10) = "LY" Then
@@ -654,7 +635,7 @@ Public Class frmExcel
 
                                                 Dim dx1 As Single = -4.7
                                                 Dim dy1 As Single = Int(UsttenMesafe(1) * Carpan) + 1.4
-                                                mycb.SetTextMatrix(Satiratla * (i + 47 - Val(Pencere(iki, 8))) + dx1,
+                                                mycb.SetTextMatrix(Satiratla * (i + 47 - Val(Pencere(PencereHangisi, 8))) + dx1,
                                                                AYukseklik - (Satiratla * pencereSon + dy1))
 
                                             End If
@@ -663,12 +644,12 @@ Public Class frmExcel
 
                                                 Dim dx2 As Single = -4.7
                                                 Dim dy2 As Single = Int(UsttenMesafe(1) * Carpan) + 1.4
-                                                mycb.SetTextMatrix(Satiratla * (i + 47 - Val(Pencere(iki, 8))) + dx2,
+                                                mycb.SetTextMatrix(Satiratla * (i + 47 - Val(Pencere(PencereHangisi, 8))) + dx2,
                                                                AYukseklik - (Satiratla * pencereSon + dy2))
 
 
                                             End If
-                                            mycb.ShowText(Mid(DosyaAdi, i, 1))
+                                            mycb.ShowText(Mid(Kodlanacak, i, 1))
                                         End If
                                         mycb.EndText()
                                         mycb.Stroke()
@@ -823,8 +804,7 @@ sonraki:
     Private Function MakeBarcodeQR(ByVal cb As PdfContentByte, ByVal gelen As String, ByVal genislik As Integer, ByVal yukseklik As Integer) As Image
 
         Dim qrcode As New BarcodeQRCode(gelen, genislik, yukseklik, Nothing)
-        Dim cimg As iTextSharp.text.Image = qrcode.GetImage()
-        Return cimg
+        Return qrcode.GetImage()
     End Function
 
     ''' <summary>
@@ -860,26 +840,26 @@ sonraki:
 
             End Select
         Next
-        Dim sevapno As String
-        Dim yeno As String
-        Dim enneedecek As String
+        Dim alanIsareti As String
+        Dim kodlama As String
+        Dim sifirDoldur As String
 
         For i = 1 To PencereSayac
-            sevapno = ""
-            yeno = ""
-            enneedecek = ""
-            sevapno = Pencere(i, 16)
-            yeno = Pencere(i, 18)
-            enneedecek = Pencere(i, 14)
+            alanIsareti = ""
+            kodlama = ""
+            sifirDoldur = ""
+            alanIsareti = Pencere(i, 16)
+            kodlama = Pencere(i, 18)
+            sifirDoldur = Pencere(i, 14)
             ' "@" in Pencere(..., 16) is saved as "0". The P line joins fields 16, 18 and 14 with
             ' no separator, so their order and widths define the format.
-            If sevapno = "@" Then
-                sevapno = "0"
+            If alanIsareti = "@" Then
+                alanIsareti = "0"
             End If
 
-            If sevapno = "1" Or Val(yeno) > 0 Then
+            If alanIsareti = "1" Or Val(kodlama) > 0 Then
 
-                dosyagidecek = dosyagidecek + "P=" + Pencere(i, 1) + "=" + sevapno + yeno + enneedecek + vbNewLine
+                dosyagidecek = dosyagidecek + "P=" + Pencere(i, 1) + "=" + alanIsareti + kodlama + sifirDoldur + vbNewLine
             End If
         Next
         For i = 1 To PencereSayac
