@@ -84,11 +84,7 @@ Public Class frmExcel
             Dim onek As String = ""
             Select Case Pencere(i, 2)
                 Case "N"
-                    If Pencere(i, 16) = "1" Then
-                        pencereAdi = Pencere(i, 3)
-                        sayac = sayac + 1
-                        gorsunmu = True
-                    ElseIf Val(Pencere(i, 18)) > 0 Then
+                    If Pencere(i, 16) = "1" Or Val(Pencere(i, 18)) > 0 Then
                         pencereAdi = Pencere(i, 3)
                         sayac = sayac + 1
                         gorsunmu = True
